@@ -570,7 +570,7 @@ eh:
 		m_helpTexts.Add(grpManualSettings.Name, YSUtil_GetHelpForControl(m_langStrings, CStr(5)))
 	End Sub
 
-	Private Sub Frame1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Frame1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles grpManualSettings.MouseMove
 		Call HandleMouseMove(grpManualSettings.Name)
 	End Sub
 
