@@ -42,10 +42,11 @@ Namespace ElnetoShared
 
             theStrings = New Dictionary(Of String, String)
             For Each aLine As String In IO.File.ReadAllLines(IO.Path.Combine(theFolder, m_languageFile))
+                Dim theEquals As Integer = aLine.IndexOf("="c)
                 If aLine.StartsWith("[") Then
                     inSection = aLine.Trim() = "[" & theSection & "]"
-                ElseIf inSection AndAlso aLine.Contains("=") Then
-                    theStrings(aLine.Substring(0, aLine.IndexOf("="c)).Trim()) = aLine.Substring(aLine.IndexOf("="c) + 1)
+                ElseIf inSection AndAlso theEquals > 0 Then
+                    theStrings(aLine.Substring(0, theEquals).Trim()) = aLine.Substring(theEquals + 1)
                 End If
             Next
         End Sub
