@@ -174,6 +174,7 @@ eh:
 		Dim renameOptions = New frmRenameOptions()
 		renameOptions.LangStrings = m_langStrings
 		Call renameOptions.ShowDialog()
+		renameOptions.Dispose()
 		txtRenameFormatDisplay.Text = GetSetting(YSUtil_GetAppTitle, m_section, m_prefRenameFormat, m_defaultRenameFormat)
 		Me.Refresh()
 	End Sub
@@ -234,6 +235,9 @@ eh:
 					SaveSetting(YSUtil_GetAppTitle, m_section, m_prefFolderStoreId & CStr(x), theStoreId)
 					lstFolderName.AddItem(theName)
 					Call RenameAttachments.RenameAttachmentsShared.GlobalShared.WriteToLog("ChooseFolder", "Storing folder: " & theName)
+				ElseIf GetSetting(YSUtil_GetAppTitle, m_section, m_prefFolderName & CStr(x), "Not Found") <> "Not Found" Then
+					' A skipped index must not keep the folder that an earlier pick stored there.
+					DeleteSetting(YSUtil_GetAppTitle, m_section, m_prefFolderName & CStr(x))
 				End If
 				' The index advances even for skipped folders, so stored indices can have gaps.
 				' LoadValues treats a missing index as "Not Found" and moves on. Example: picking
@@ -301,6 +305,9 @@ eh:
 					SaveSetting(YSUtil_GetAppTitle, m_section, m_prefFolderStoreId & CStr(x), theStoreId)
 					lstFolderName.AddItem(theName)
 					Call RenameAttachments.RenameAttachmentsShared.GlobalShared.WriteToLog("ChooseFolder", "Storing folder: " & theName)
+				ElseIf GetSetting(YSUtil_GetAppTitle, m_section, m_prefFolderName & CStr(x), "Not Found") <> "Not Found" Then
+					' A skipped index must not keep the folder that an earlier pick stored there.
+					DeleteSetting(YSUtil_GetAppTitle, m_section, m_prefFolderName & CStr(x))
 				End If
 				x += 1
 			Next

@@ -45,13 +45,17 @@ Public Class FolderTests
     End Sub
 
     <Fact>
-    Public Sub ChooseMultiFolderSkipsDraftsButAdvancesTheIndexAndANewPanelListsTheFolders()
+    Public Sub ChooseMultiFolderSkipsDraftsButAdvancesTheIndexOverAnEarlierPickAndANewPanelListsTheFolders()
         Dim theHost As New TestHost()
         For Each aStore As Outlook.MAPIFolder In theHost.OutlookApplication.GetNamespace("MAPI").Folders
+            aStore.Folders.Add("Projects")
             aStore.Folders.Add("Archive")
         Next
         Dim thePanel = OpenPanel(theHost)
         thePanel.C1DockingTab1.SelectedIndex = 0
+        Using New DialogWatcher(Pick("Inbox", "Projects", "Archive"))
+            thePanel.cmdChooseMultiFolder.PerformClick()
+        End Using
         Using New DialogWatcher(Pick("Inbox", "Drafts", "Archive"))
             thePanel.cmdChooseMultiFolder.PerformClick()
         End Using
