@@ -179,8 +179,7 @@ eh:
 		Me.Refresh()
 	End Sub
 
-	Private Sub cmdSingleFolder_Click(sender _
-												 As System.Object, e As System.EventArgs) Handles cmdChooseSingleFolder.Click
+	Private Sub cmdChooseSingleFolder_Click(sender As System.Object, e As System.EventArgs) Handles cmdChooseSingleFolder.Click
 		On Error GoTo eh
 
 		Dim theApp As Outlook.Application = m_host.OutlookApplication
@@ -255,7 +254,7 @@ eh:
 		Err.Clear()
 	End Sub
 
-	Private Sub cmdMultiFolders_Click(sender As System.Object, e As System.EventArgs) Handles cmdChooseMultiFolder.Click
+	Private Sub cmdChooseMultiFolder_Click(sender As System.Object, e As System.EventArgs) Handles cmdChooseMultiFolder.Click
 		Dim theApp As Outlook.Application = m_host.OutlookApplication
 		Dim theNameSpace As Outlook.NameSpace
 		Dim theTmpPath As Outlook.MAPIFolder
@@ -322,7 +321,7 @@ eh:
 	''' both read m_langStrings. m_isDirty is cleared last so that nothing done during load counts
 	''' as a user change.
 	''' </summary>
-	Private Sub UserControl_Show(sender As Object, e As EventArgs) Handles Me.Load
+	Private Sub UC1_Load(sender As Object, e As EventArgs) Handles Me.Load
 		m_initializing = True
 
 		Call YSUtil_SetTheme(Me)
@@ -577,7 +576,7 @@ eh:
 		m_helpTexts.Add(grpManualSettings.Name, YSUtil_GetHelpForControl(m_langStrings, CStr(5)))
 	End Sub
 
-	Private Sub Frame1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles grpManualSettings.MouseMove
+	Private Sub grpManualSettings_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles grpManualSettings.MouseMove
 		Call HandleMouseMove(grpManualSettings.Name)
 	End Sub
 
