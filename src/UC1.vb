@@ -184,7 +184,7 @@ eh:
 
 		Dim theApp As Outlook.Application = m_host.OutlookApplication
 		Dim theNameSpace As Outlook.NameSpace
-		Dim theTmpPath As Outlook.MAPIFolder
+		Dim theDefaultFolder As Outlook.MAPIFolder
 		Dim anEntry As String
 		Dim theStoreId As String
 		Dim theName As String
@@ -213,15 +213,15 @@ eh:
 			' GetDefaultFolder returns the default store's Outbox, Drafts and Deleted Items.
 			' Picked folders are matched against them by EntryID only.
 			theNameSpace = theApp.GetNamespace("MAPI")
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox) ' outbox
-			outboxEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDrafts) ' drafts
-			draftsEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDeletedItems) ' deleted items
-			deletedItemsEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox) ' outbox
+			outboxEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDrafts) ' drafts
+			draftsEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDeletedItems) ' deleted items
+			deletedItemsEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
 			theNameSpace = Nothing
 
 			For Each currentEntry As KeyValuePair(Of String, CFolder) In m_synchronizeFolderList
@@ -257,7 +257,7 @@ eh:
 	Private Sub cmdChooseMultiFolder_Click(sender As System.Object, e As System.EventArgs) Handles cmdChooseMultiFolder.Click
 		Dim theApp As Outlook.Application = m_host.OutlookApplication
 		Dim theNameSpace As Outlook.NameSpace
-		Dim theTmpPath As Outlook.MAPIFolder
+		Dim theDefaultFolder As Outlook.MAPIFolder
 		Dim anEntry As String
 		Dim theStoreId As String
 		Dim theName As String
@@ -283,15 +283,15 @@ eh:
 			SaveSetting(YSUtil_GetAppTitle, m_section, m_prefFolderCount, CStr(m_synchronizeFolderList.Count))
 
 			theNameSpace = theApp.GetNamespace("MAPI")
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox) ' outbox
-			outboxEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDrafts) ' drafts
-			draftsEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
-			theTmpPath = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDeletedItems) ' deleted items
-			deletedItemsEntry = theTmpPath.EntryID
-			theTmpPath = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox) ' outbox
+			outboxEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDrafts) ' drafts
+			draftsEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
+			theDefaultFolder = theNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderDeletedItems) ' deleted items
+			deletedItemsEntry = theDefaultFolder.EntryID
+			theDefaultFolder = Nothing
 			theNameSpace = Nothing
 
 			For Each currentEntry As KeyValuePair(Of String, CFolder) In m_synchronizeFolderList
