@@ -341,7 +341,7 @@ eh:
 	End Sub
 
 	Private Sub SetControlsWithLocalStrings()
-		grpManualSettings.Text = YSUtil_GetHelpForControl(m_langStrings, CStr(6))
+		grpManualSettings.Text = YSUtil_GetHelpForControl(m_langStrings, "6")
 	End Sub
 
 	Public Sub SetHost(ByRef theHost As Object) Implements ElnetoInterfaceEngine.IModulePropAPI.SetHost
@@ -573,7 +573,7 @@ eh:
 	Private Sub LoadHelpText()
 		m_helpTexts = New Dictionary(Of String, String)
 
-		m_helpTexts.Add(grpManualSettings.Name, YSUtil_GetHelpForControl(m_langStrings, CStr(5)))
+		m_helpTexts.Add(grpManualSettings.Name, YSUtil_GetHelpForControl(m_langStrings, "5"))
 	End Sub
 
 	Private Sub grpManualSettings_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles grpManualSettings.MouseMove

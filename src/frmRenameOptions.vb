@@ -59,7 +59,7 @@ Friend Class frmRenameOptions
         ' applies only when the key is absent, and it replaces the designer's sample text.
         txtTemplateFileName.Text = GetSetting(CYSUtil.YSUtil_GetAppTitle(), "RenameAttachments", "RenameFormat", "<subject> - <received date> - <attachment name>")
         txtDateTimeFormat.Text = GetSetting(CYSUtil.YSUtil_GetAppTitle(), "RenameAttachments", "RenameDateTimeFormat", "yyyy-MM-dd hh-mm")
-        txtRenameIncrement.Text = GetSetting(CYSUtil.YSUtil_GetAppTitle(), "RenameAttachments", "RenameIncrement", CStr(1))
+        txtRenameIncrement.Text = GetSetting(CYSUtil.YSUtil_GetAppTitle(), "RenameAttachments", "RenameIncrement", "1")
 
         CYSUtil.YSUtil_CenterForm(Me)
         ' This runs after the settings are read. It overwrites the designer texts of labels,
@@ -71,41 +71,41 @@ Friend Class frmRenameOptions
     Private Sub SetControlsWithLocalStrings()
         ' Each control reads a fixed key from the language dictionary, and the keys are not
         ' consecutive. Changing a number here changes which text is shown.
-        Me.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(151))
-        cmdExit.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(152))
+        Me.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "151")
+        cmdExit.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "152")
 
-        FrameRenameOptions.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(153))
+        FrameRenameOptions.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "153")
 
-        lblInstructions.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(154))
+        lblInstructions.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "154")
 
-        lblTemplateFilename.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(155))
+        lblTemplateFilename.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "155")
 
-        FrameKeywords.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(156))
+        FrameKeywords.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "156")
 
-        lblKeywordAttachmentName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(157))
-        lblKeywordSubject.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(159))
+        lblKeywordAttachmentName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "157")
+        lblKeywordSubject.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "159")
 
-        lblKeywordSenderName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(160))
-        lblKeywordSenderAddress.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(161))
+        lblKeywordSenderName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "160")
+        lblKeywordSenderAddress.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "161")
 
-        lblKeywordTo.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(183))
-        lblKeywordReceivedDate.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(162))
+        lblKeywordTo.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "183")
+        lblKeywordReceivedDate.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "162")
 
-        FrameExamples.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(163))
+        FrameExamples.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "163")
 
-        lblExamples.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(164))
+        lblExamples.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "164")
 
-        lblExample1.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(165))
-        lblExample1TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(166))
-        txtExample1TemplateFilename.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(167))
-        lblExample1ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(168))
-        txtExample1ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(169))
+        lblExample1.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "165")
+        lblExample1TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "166")
+        txtExample1TemplateFilename.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "167")
+        lblExample1ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "168")
+        txtExample1ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "169")
 
-        lblExample2.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(170))
-        lblExample2TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(171))
-        txtExample2TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(172))
-        lblExample2ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(173))
-        txtExample2ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, CStr(174))
+        lblExample2.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "170")
+        lblExample2TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "171")
+        txtExample2TemplateFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "172")
+        lblExample2ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "173")
+        txtExample2ResultingFileName.Text = CYSUtil.YSUtil_GetHelpForControl(m_langStrings, "174")
 
     End Sub
 
