@@ -19,7 +19,6 @@ Friend Class frmRenameOptions
     Private Sub btnValidateFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidateFormat.Click
         On Error Resume Next
         Dim strTestDateFormat As String
-        Dim intX As MsgBoxResult
         Err.Clear()
 
         ' A format string that DateTime.ToString rejects raises an error here. On Error Resume
@@ -27,9 +26,9 @@ Friend Class frmRenameOptions
         strTestDateFormat = Now.ToString(txtDateTimeFormat.Text)
 
         If Err.Number <> 0 Then
-            intX = MsgBox("This is an invalid format.  Please refer to the help file to learn about the different formats.", MsgBoxStyle.OkOnly, "Invalid Format")
+            MsgBox("This is an invalid format.  Please refer to the help file to learn about the different formats.", MsgBoxStyle.OkOnly, "Invalid Format")
         Else
-            intX = MsgBox("This is a valid format.  Current date and time in that format: " & strTestDateFormat, MsgBoxStyle.OkOnly, "Valid Format")
+            MsgBox("This is a valid format.  Current date and time in that format: " & strTestDateFormat, MsgBoxStyle.OkOnly, "Valid Format")
         End If
 
         Err.Clear()
